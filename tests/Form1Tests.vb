@@ -46,8 +46,9 @@ Public Class Form1Tests
    Private Function Find(ByVal count As Integer) As List(Of String)
       Dim blog As String = IO.Directory.CreateDirectory(IO.Path.Combine(Blogs, name)).FullName
       For i As Integer = 1 To count
-         IO.File.WriteAllBytes(IO.Path.Combine(blog, i & ".png"), New Byte() {CByte(i), 1, 2, 3})
-         IO.File.SetLastWriteTimeUtc(IO.Path.Combine(blog, i & ".png"), DateTime.UtcNow.AddMinutes(i))
+         Dim image As String = IO.Path.Combine(blog, i & ".png")
+         IO.File.WriteAllBytes(image, New Byte() {CByte(i), 1, 2, 3})
+         IO.File.SetLastWriteTimeUtc(image, DateTime.UtcNow.AddMinutes(i))
       Next
       form.txtAccountName.Text = name
       Return Click(form.btnExtractImages)
