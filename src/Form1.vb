@@ -23,6 +23,7 @@ Public Class Form1
       Try
 
          proDownloads.Value = 0
+         TextBox1.Text = ""
 
          ' num=5 asks for at most five photo posts, starting from the newest (start=0).
          Dim xmlDocument As XDocument = _
@@ -61,17 +62,20 @@ Public Class Form1
          My.Computer.FileSystem.CreateDirectory(TextBox2.Text & "\" & txtAccountName.Text)
       Catch ex As Exception
          MsgBox("Error Creating Personal Folder")
+         btnRun.Enabled = True
+         Exit Sub
       End Try
 
+      Dim strFailed As String = ""
       For Each file As String In arrSelections
 
          Try
 
             ' The empty entry after the final "|" marks the end of the list, so this branch
-            ' reports completion and clears the stored list.
+            ' reports completion and keeps only the images that failed, for a retry.
             If file = "" Then
                MsgBox("All Images Downloaded")
-               TextBox1.Text = ""
+               TextBox1.Text = strFailed
             Else
 
                Dim strFullPath As String = file
@@ -83,6 +87,7 @@ Public Class Form1
 
          Catch ws As Exception
             MsgBox("Error: " & ws.Message)
+            strFailed += file & "|"
             ' Run is enabled again so the user can retry, and the loop still moves on to the next
             ' file.
             btnRun.Enabled = True

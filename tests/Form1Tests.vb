@@ -84,7 +84,8 @@ Public Class Form1Tests
 
    <Fact>
    Public Sub FindImagesKeepsTheFiveNewestAddresses()
-      Assert.Equal({"Images Found And Ready To Download"}, Find(7))
+      Find(7)
+      Assert.Equal({"Images Found And Ready To Download"}, Click(form.btnExtractImages))
       Dim host As String = "http://" & name & ".tumblr.com/"
       Assert.Equal(host & "7.png|" & host & "6.png|" & host & "5.png|" & host & "4.png|" & host & "3.png|", form.TextBox1.Text)
       Assert.True(form.btnSaveTo.Enabled)
@@ -121,10 +122,11 @@ Public Class Form1Tests
    End Sub
 
    <Fact>
-   Public Sub RunReportsAnImageThatHasGoneAndStillDownloadsTheRest()
+   Public Sub RunReportsAnImageThatHasGoneAndStillDownloadsTheRestThenRetriesIt()
       Find(3)
       Dim saved As String = IO.Path.Combine(SaveTo(), name)
-      IO.File.Delete(IO.Path.Combine(Blogs, name, "2.png"))
+      Dim gone As String = IO.Path.Combine(Blogs, name, "2.png")
+      IO.File.Move(gone, gone & ".away")
       Dim said As List(Of String) = Click(form.btnRun)
       Assert.Equal(2, said.Count)
       Assert.StartsWith("Error: ", said(0))
@@ -132,5 +134,8 @@ Public Class Form1Tests
       Assert.True(IO.File.Exists(IO.Path.Combine(saved, "1.png")))
       Assert.True(IO.File.Exists(IO.Path.Combine(saved, "3.png")))
       Assert.True(form.btnRun.Enabled)
+      IO.File.Move(gone & ".away", gone)
+      Assert.Equal({"All Images Downloaded"}, Click(form.btnRun))
+      Assert.True(IO.File.Exists(IO.Path.Combine(saved, "2.png")))
    End Sub
 End Class
