@@ -85,8 +85,8 @@ Public Class Form1
 
             End If
 
-         Catch ws As Exception
-            MsgBox("Error: " & ws.Message)
+         Catch ex As Exception
+            MsgBox("Error: " & ex.Message)
             strFailed += file & "|"
             ' Run is enabled again so the user can retry, and the loop still moves on to the next
             ' file.
