@@ -78,8 +78,7 @@ Public Class Form1
                TextBox1.Text = strFailed
             Else
 
-               Dim strFullPath As String = file
-               Dim strFileName As String = IO.Path.GetFileName(strFullPath)
+               Dim strFileName As String = IO.Path.GetFileName(file)
                My.Computer.Network.DownloadFile(file, TextBox2.Text & "\" & txtAccountName.Text & "\" & strFileName)
                proDownloads.Value = proDownloads.Value + 1
 
